@@ -405,6 +405,12 @@ Public Class Form1
                             Minute = 2
                             Second = 30
                             LabelMode.Text = "LOOP 2.5m"
+                        Case "LOOP 2m"
+                            Minute = 1
+                            LabelMode.Text = "LOOP 2m I"
+                        Case "LOOP 2m I"
+                            Minute = 2
+                            LabelMode.Text = "LOOP 2m"
                         Case "LOOP 1.5m"
                             Second = 30
                             LabelMode.Text = "LOOP 1.5m I"

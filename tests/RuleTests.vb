@@ -49,4 +49,20 @@ Public Class RuleTests
         Raise(Item("PictureBoxSecond"), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal("00:59", Time())
     End Sub
+
+    <Fact>
+    Public Sub Loop2mAlternatesWithAOneMinuteInterval()
+        Open()
+        Click("PictureBoxGong", 3)
+        Assert.Equal("LOOP 2m 02:00", Mode() & " " & Time())
+        Click("PictureBoxStart")
+        Elapse(60)
+        Assert.True(WaitFor(Function() Time() = "01:00", 2))
+        Elapse(120)
+        Assert.True(WaitFor(Function() Mode() = "LOOP 2m I", 2))
+        Assert.Equal("01:00", Time())
+        Elapse(60)
+        Assert.True(WaitFor(Function() Mode() = "LOOP 2m", 2))
+        Assert.Equal({"02:00", "R2"}, {Time(), Item("LabelRound").Text})
+    End Sub
 End Class
