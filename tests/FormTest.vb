@@ -92,7 +92,7 @@ Public MustInherit Class FormTest
 
     Private Sub DialogTimer_Tick(sender As Object, e As EventArgs) Handles DialogTimer.Tick
         For Each dialog As Form In Application.OpenForms
-            If dialog IsNot Form Then
+            If dialog.Modal Then
                 Dialogs += 1
                 Respond(dialog)
                 Return
@@ -104,6 +104,7 @@ Public MustInherit Class FormTest
         DialogTimer.Dispose()
         ' The close icon stops the sound too.
         If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Click("LabelClose")
+        Form?.Dispose()
         Environment.CurrentDirectory = Home
         IO.Directory.Delete(Folder, True)
     End Sub

@@ -117,6 +117,10 @@ Public Class JobTests
         Assert.Equal("00:01", Time())
         Assert.True(WaitFor(Function() Mode() = "LOOP +", 3))
         Assert.Equal({"00:02", "R2"}, {Time(), Item("LabelRound").Text})
+        ' The alarm of a round stops by itself after 10 s, even when the run is stopped.
+        Click("PictureBoxStop")
+        Assert.True(Item("PictureBoxAlarmstop").Visible)
+        Assert.True(WaitFor(Function() Not Item("PictureBoxAlarmstop").Visible, 11))
     End Sub
 
     <Fact>
