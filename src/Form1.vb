@@ -346,8 +346,8 @@ Public Class Form1
                     TimerStopwatch.Start()
 
                 End If
-                ' Beyond 100 minutes the display is held at 99:59 and counting stops.
-                If Minute > 100 Then
+                ' From 100 minutes on the display is held at 99:59 and counting stops.
+                If Minute > 99 Then
                     LabelMinute.Text = 99
                     LabelSecond.Text = 59
                     TimerStopwatch.Stop()
