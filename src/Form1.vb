@@ -103,15 +103,14 @@ Public Class Form1
         My.Computer.Audio.Stop() '起動アラームを停止
         Startpositionx = Me.Left
         Startpositiony = Me.Top
-        ' Screen coordinates are converted from the string back to Integer.
-        X = Cursor.Position.X.ToString
-        Y = Cursor.Position.Y.ToString
+        X = Cursor.Position.X
+        Y = Cursor.Position.Y
         Clickchecker = "window"
     End Sub
     Private Sub Form1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If Clickchecker = "window" Then
-            X2 = Cursor.Position.X.ToString
-            Y2 = Cursor.Position.Y.ToString
+            X2 = Cursor.Position.X
+            Y2 = Cursor.Position.Y
             ' Moves the form by the cursor offset, e.g. form at 100, press at 150, cursor now 170
             ' puts the left edge at 120.
             Me.Left = X2 - X + Startpositionx
