@@ -1,6 +1,6 @@
 Namespace My
 
-    'The start: the compiler's My template supplies Sub Main, which runs this application.
+    'The compiler's My template supplies Sub Main, which runs this application.
     Partial Friend Class MyApplication
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
